@@ -1,0 +1,25 @@
+Imports Microsoft.Win32
+Module Module1
+
+    ''' <summary>
+    ''' Lists value names whose data equals devicename; matches A and B give "A, B", none gives "".
+    ''' </summary>
+    Public Function GetLDN(ByVal keyname As String, ByVal devicename As String) As String
+
+        Dim ver As String
+        GetLDN = ""
+
+        Dim rk As Microsoft.Win32.RegistryKey
+        rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\oleforretail\serviceopos\" & keyname)
+        For Each ver In rk.GetValueNames
+            If rk.GetValue(ver) = devicename Then
+                GetLDN = GetLDN & ver & ", "
+            End If
+        Next
+
+        ' Drops the trailing ", ".
+        If GetLDN <> "" Then GetLDN = Mid(GetLDN, 1, GetLDN.Length - 2)
+
+    End Function
+
+End Module
