@@ -1,0 +1,108 @@
+Public Class CashdrawerDLL
+    Dim DeviceName As String
+    Dim Device As POS.Devices.OPOSCashDrawer = New POS.Devices.OPOSCashDrawerClass
+    Dim rc As Integer
+    Dim openflag As Boolean = True
+    Private Sub Cashdrawer_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        DeviceName = ComboBox1.SelectedItem
+        DeviceInfo()
+    End Sub
+    ''' <summary>
+    ''' Opens the device only to read its properties, then closes it again, leaving no open session
+    ''' behind.
+    ''' </summary>
+    Sub DeviceInfo()
+        Device.Open(DeviceName)
+        TextBox4.Text = "Name: " & Chr(9) & Chr(9) & Chr(9) & DeviceName & Chr(13) & Chr(10)
+        TextBox4.Text = TextBox4.Text & "Device Name: " & Chr(9) & Chr(9) & Device.DeviceName & Chr(13) & Chr(10)
+        If GetLDN("cashdrawer", DeviceName) <> "" Then
+            TextBox4.Text = TextBox4.Text & "LDN: " & Chr(9) & Chr(9) & Chr(9) & GetLDN("cashdrawer", DeviceName) & Chr(13) & Chr(10)
+        End If
+        TextBox4.Text = TextBox4.Text & "Device Description: " & Chr(9) & Device.DeviceDescription & Chr(13) & Chr(10)
+        TextBox4.Text = TextBox4.Text & "Control Object Description: " & Chr(9) & Device.ControlObjectDescription & Chr(13) & Chr(10)
+        TextBox4.Text = TextBox4.Text & "Control Object Version: " & Chr(9) & Device.ControlObjectVersion & Chr(13) & Chr(10)
+        TextBox4.Text = TextBox4.Text & "Service Object Description: " & Chr(9) & Device.ServiceObjectDescription & Chr(13) & Chr(10)
+        TextBox4.Text = TextBox4.Text & "Service Object Version: " & Chr(9) & Device.ServiceObjectVersion
+        Device.Close()
+        TextBox4.Refresh()
+        TextBox1.Clear()
+        TextBox1.Refresh()
+    End Sub
+    ''' <summary>
+    ''' Polls while the drawer is open. Once DrawerOpened reads False, the device is disabled,
+    ''' released and closed.
+    ''' </summary>
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+        System.Windows.Forms.Application.DoEvents()
+
+        Dim State As Boolean = Device.DrawerOpened
+        If State = False Then
+            ' Stop first so a later tick cannot run this teardown again on an already closed
+            ' device.
+            Timer1.Stop()
+            TextBox1.Text = TextBox1.Text & "Cash Drawer is closed" & Chr(13) & Chr(10)
+            Device.DeviceEnabled = False
+            TextBox1.Text = TextBox1.Text & "Disable  rc = " & rc & Chr(13) & Chr(10)
+            rc = Device.ReleaseDevice()
+            TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & Chr(13) & Chr(10)
+            rc = Device.Close()
+            TextBox1.Text = TextBox1.Text & "Close  rc = " & rc & Chr(13) & Chr(10)
+        End If
+    End Sub
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        ' False means an earlier click left the device open and claimed, so it is disabled,
+        ' released and closed before reopening.
+        If openflag = False Then
+            openflag = True
+            TextBox1.Clear()
+            Device.DeviceEnabled = False
+            Device.ReleaseDevice()
+            Device.Close()
+        End If
+        rc = Device.Open(DeviceName)
+        TextBox1.Text = "Open devicename " & DeviceName & "  rc = " & rc & Chr(13) & Chr(10)
+        ' Waits up to 500 ms for exclusive access.
+        rc = Device.ClaimDevice(500)
+        TextBox1.Text = TextBox1.Text & "Claim  rc = " & rc & Chr(13) & Chr(10)
+        Device.DeviceEnabled = True
+        TextBox1.Text = TextBox1.Text & "Enable" & Chr(13) & Chr(10)
+
+        rc = Device.OpenDrawer()
+        TextBox1.Text = TextBox1.Text & "Opening Drawer  rc = " & rc & Chr(13) & Chr(10)
+        Dim state As Boolean
+        state = Device.DrawerOpened
+        If state = True Then
+            TextBox1.Text = TextBox1.Text & "Cash Drawer is open" & Chr(13) & Chr(10)
+            Timer1.Start()
+        Else
+            TextBox1.Text = TextBox1.Text & "Cash Drawer is closed" & Chr(13) & Chr(10)
+            ' The timer starts even when the drawer reads closed, so the first tick still releases
+            ' and closes the device.
+            Timer1.Start()
+        End If
+        openflag = False
+    End Sub
+    Private Sub ComboBox1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBox1.SelectedIndexChanged
+        DeviceName = ComboBox1.Text
+        DeviceInfo()
+    End Sub
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
+        ' Only an enabled device is torn down; otherwise the form just closes.
+        If Device.DeviceEnabled = True Then
+            Device.DeviceEnabled = False
+            TextBox1.Text = TextBox1.Text & "Disable  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Refresh()
+            rc = Device.ReleaseDevice()
+            TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Refresh()
+            rc = Device.Close()
+            TextBox1.Text = TextBox1.Text & "Close  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Refresh()
+
+            ' The Refresh calls paint the log at once, and this pause keeps it on screen for 1.2
+            ' seconds before the form closes.
+            System.Threading.Thread.Sleep(1200)
+        End If
+        Me.Close()
+    End Sub
+End Class
