@@ -1,6 +1,6 @@
 Public Class MSROCX
     Dim DeviceName As String
-    Dim Device As OposMSR_1_6_Lib.OPOSMSR = New OposMSR_1_6_Lib.OPOSMSRClass
+    Dim WithEvents Device As OposMSR_1_6_Lib.OPOSMSR = New OposMSR_1_6_Lib.OPOSMSRClass
     Dim rc As Integer
 
     Private Sub MSR_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -30,7 +30,7 @@ Public Class MSROCX
     End Sub
 
     'DataEvent
-    Private Sub MSRDataEvent()
+    Private Sub MSRDataEvent() Handles Device.DataEvent
         TextBox6.Text = Device.Track1Data
         TextBox7.Text = Device.Track2Data
         TextBox8.Text = Device.Track3Data
@@ -65,5 +65,13 @@ Public Class MSROCX
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+        rc = Device.Open(DeviceName)
+        TextBox3.Text = "Open " & DeviceName & "  rc = " & rc & vbCrLf
+        rc = Device.ClaimDevice(500)
+        TextBox3.Text &= "Claim  rc = " & rc & vbCrLf
+        Device.DeviceEnabled = True
+        TextBox3.Text &= "Enable" & vbCrLf
+        ' Each swipe then reaches MSRDataEvent.
+        Device.DataEventEnabled = True
     End Sub
 End Class
