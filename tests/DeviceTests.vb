@@ -28,12 +28,14 @@ Public Class DeviceTests
 
     <Fact>
     Public Sub DeviceInfoShowsTheChosenDeviceAndItsLogicalName()
+        Registry.LocalMachine.CreateSubKey("Software\OLEforRetail\ServiceOPOS\linedisplay").SetValue("Shop", "display1")
         Dim display As Form = Open("Button2", True, "LineDisplay")
         UI(Sub() DirectCast(Ctl(display, "ComboBox1"), ComboBox).SelectedItem = "display1")
         Dim info As String = Text(display, "TextBox4")
         Assert.Contains("Name: " & vbTab & vbTab & vbTab & "display1", info)
         Assert.Contains("Device Name: " & vbTab & vbTab & "Test display 1", info)
-        Assert.Contains("LDN: " & vbTab & vbTab & vbTab & "LDNlinedisplay", info)
+        ' Every logical name of the device, joined by ", ".
+        Assert.Matches("LDN: \t\t\t(LDNlinedisplay, Shop|Shop, LDNlinedisplay)\r\n", info)
         Assert.Contains("Service Object Version: " & vbTab & "1006000", info)
         UI(Sub() DirectCast(Ctl(display, "ComboBox1"), ComboBox).SelectedItem = "display2")
         info = Text(display, "TextBox4")
