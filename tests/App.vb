@@ -65,7 +65,7 @@ Public Module App
     Public Sub WaitFor(ByVal condition As Func(Of Boolean))
         Dim until As Date = Date.Now.AddSeconds(10)
         Do Until condition()
-            If Date.Now > until Then Throw New TimeoutException(String.Join(",", Application.OpenForms.Cast(Of Form).Select(Function(o) o.Name & "/" & o.GetType().Name & "/" & o.Visible)))
+            If Date.Now > until Then Throw New TimeoutException("Open forms: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Select(Function(o) o.GetType().Name)))
             Thread.Sleep(50)
         Loop
     End Sub
