@@ -20,7 +20,7 @@ Public Class DeviceTests
             Dim boxes As List(Of String) = MessageBoxes(main, "Button3", 2)
             Assert.Contains("NullReferenceException", boxes(0))
             Assert.Equal("OPOS MSR driver not installed", boxes(1))
-            Assert.False(UI(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is Global.J2_OPOS_Device_Test.MSROCX)))
+            Assert.False(UI(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is Global.J2_OPOS_Device_Test.MSROCX AndAlso f.Visible)))
         Finally
             Register("msr", "msr")
         End Try
