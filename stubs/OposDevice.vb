@@ -53,8 +53,9 @@ Public MustInherit Class OposDevice
 
     Private ReadOnly Property Claimed As Boolean
         Get
+            Dim holder As OposDevice = Nothing
             SyncLock Holders
-                Return KeyName IsNot Nothing AndAlso Holders.ContainsKey(KeyName) AndAlso Holders(KeyName) Is Me
+                Return KeyName IsNot Nothing AndAlso Holders.TryGetValue(KeyName, holder) AndAlso holder Is Me
             End SyncLock
         End Get
     End Property

@@ -19,9 +19,10 @@ Public Module App
             ' Mono keeps HKLM in files under this folder; it must be set before the registry is used.
             Environment.SetEnvironmentVariable("MONO_REGISTRY_PATH", Path.Combine(Folder, "registry"))
             Directory.CreateDirectory(Folder)
-            For Each kind In {"cashdrawer drawer", "linedisplay display", "msr msr", "posprinter printer"}
-                Register(kind.Split(" "c)(0), kind.Split(" "c)(1))
-            Next
+            Register("cashdrawer", "drawer")
+            Register("linedisplay", "display")
+            Register("msr", "msr")
+            Register("posprinter", "printer")
             Dim ui As New Thread(Sub() Global.J2_OPOS_Device_Test.My.MyApplication.Main(New String() {}))
             ui.IsBackground = True
             ui.SetApartmentState(ApartmentState.STA)
