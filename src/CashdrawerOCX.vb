@@ -10,10 +10,11 @@ Public Class CashdrawerOCX
     End Sub
     ''' <summary>
     ''' Opens the device only to read its properties, then closes it again, leaving no open session
-    ''' behind.
+    ''' behind. While Open Drawer's session holds the device this Open fails, and that session is
+    ''' left for the timer to close.
     ''' </summary>
     Sub DeviceInfo()
-        Device.Open(DeviceName)
+        Dim openrc As Integer = Device.Open(DeviceName)
         TextBox4.Text = "Name: " & Chr(9) & Chr(9) & Chr(9) & DeviceName & Chr(13) & Chr(10)
         TextBox4.Text = TextBox4.Text & "Device Name: " & Chr(9) & Chr(9) & Device.DeviceName & Chr(13) & Chr(10)
         If GetLDN("cashdrawer", DeviceName) <> "" Then
@@ -24,7 +25,7 @@ Public Class CashdrawerOCX
         TextBox4.Text = TextBox4.Text & "Control Object Version: " & Chr(9) & Device.ControlObjectVersion & Chr(13) & Chr(10)
         TextBox4.Text = TextBox4.Text & "Service Object Description: " & Chr(9) & Device.ServiceObjectDescription & Chr(13) & Chr(10)
         TextBox4.Text = TextBox4.Text & "Service Object Version: " & Chr(9) & Device.ServiceObjectVersion
-        Device.Close()
+        If openrc = 0 Then Device.Close()
         TextBox4.Refresh()
         TextBox1.Clear()
         TextBox1.Refresh()
@@ -43,7 +44,7 @@ Public Class CashdrawerOCX
             Timer1.Stop()
             TextBox1.Text = TextBox1.Text & "Cash Drawer is closed" & Chr(13) & Chr(10)
             Device.DeviceEnabled = False
-            TextBox1.Text = TextBox1.Text & "Disable  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Disable" & Chr(13) & Chr(10)
             rc = Device.ReleaseDevice()
             TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & Chr(13) & Chr(10)
             rc = Device.Close()
@@ -91,7 +92,7 @@ Public Class CashdrawerOCX
         ' Only an enabled device is torn down; otherwise the form just closes.
         If Device.DeviceEnabled = True Then
             Device.DeviceEnabled = False
-            TextBox1.Text = TextBox1.Text & "Disable  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Disable" & Chr(13) & Chr(10)
             TextBox1.Refresh()
             rc = Device.ReleaseDevice()
             TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & Chr(13) & Chr(10)

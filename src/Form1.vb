@@ -13,7 +13,8 @@ Public Class Form1
     ''' MSR, 4 printer) with the service names under
     ''' HKLM\Software\oleforretail\serviceopos\&lt;key&gt;. The OCX or DLL form is chosen by the
     ''' radio buttons. Returns False after showing the error for any failure, including a missing
-    ''' key, where OpenSubKey returns Nothing and GetSubKeyNames throws.
+    ''' key, where OpenSubKey returns Nothing and GetSubKeyNames throws, and False with no error when
+    ''' the key holds no service names.
     ''' </summary>
     Public Function GetRegKeys(ByVal cb As Integer, ByVal key As String) As Boolean
 
@@ -29,7 +30,7 @@ Public Class Form1
 
             ' get listing of all subkey names
             subKeys = localMachineKey.GetSubKeyNames()
-            ' With no subkeys nothing is added but True is still returned.
+            ' With no subkeys nothing is added and False is returned.
             If subKeys.Length > 0 Then
                 ' Touching a My.Forms default instance creates the form, and a form whose control
                 ' can't be created throws InvalidOperationException. That is swallowed here, so
@@ -37,44 +38,44 @@ Public Class Form1
                 ' missing control.
                 Try
 
-                    ' Names are appended and the list is never cleared, so the combo keeps
-                    ' whatever earlier calls added.
+                    ' A name the combo already lists is not added again, so a repeated click
+                    ' while the form stays open lists each device once.
                     For idx = 0 To subKeys.Length - 1
                         Select Case cb
                             Case 1
                                 '## Cashdrawer
                                 If RadioButton1.Checked = True Then
-                                    My.Forms.CashdrawerOCX.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.CashdrawerOCX.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.CashdrawerOCX.ComboBox1.Items.Add(subKeys(idx))
                                 End If
                                 If RadioButton2.Checked = True Then
-                                    My.Forms.CashdrawerDLL.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.CashdrawerDLL.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.CashdrawerDLL.ComboBox1.Items.Add(subKeys(idx))
                                 End If
 
                             Case 2
                                 '## LineDisplay
                                 If RadioButton1.Checked = True Then
-                                    My.Forms.LineDisplayOCX.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.LineDisplayOCX.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.LineDisplayOCX.ComboBox1.Items.Add(subKeys(idx))
                                 End If
                                 If RadioButton2.Checked = True Then
-                                    My.Forms.LineDisplayDLL.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.LineDisplayDLL.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.LineDisplayDLL.ComboBox1.Items.Add(subKeys(idx))
                                 End If
 
                             Case 3
                                 '## MSR
                                 If RadioButton1.Checked = True Then
-                                    My.Forms.MSROCX.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.MSROCX.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.MSROCX.ComboBox1.Items.Add(subKeys(idx))
                                 End If
                                 If RadioButton2.Checked = True Then
-                                    My.Forms.MSRDLL.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.MSRDLL.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.MSRDLL.ComboBox1.Items.Add(subKeys(idx))
                                 End If
 
                             Case 4
                                 '## Printer
                                 If RadioButton1.Checked = True Then
-                                    My.Forms.PrinterOCX.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.PrinterOCX.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.PrinterOCX.ComboBox1.Items.Add(subKeys(idx))
                                 End If
                                 If RadioButton2.Checked = True Then
-                                    My.Forms.PrinterDLL.ComboBox1.Items.Add(subKeys(idx))
+                                    If Not My.Forms.PrinterDLL.ComboBox1.Items.Contains(subKeys(idx)) Then My.Forms.PrinterDLL.ComboBox1.Items.Add(subKeys(idx))
                                 End If
 
                         End Select
@@ -87,7 +88,7 @@ Public Class Form1
             ' close the subkey
             localMachineKey.Close()
 
-            Return True
+            Return subKeys.Length > 0
 
         Catch err As Exception
             MsgBox(err.ToString)

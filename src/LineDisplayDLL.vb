@@ -51,8 +51,8 @@ Public Class LineDisplayDLL
         Device.Open(DeviceName)
         Device.ClaimDevice(500)
         Device.DeviceEnabled = True
-        ' Claim waits up to 500 ms; one space is written at row 1, column 0.
-        Device.DisplayTextAt(1, 0, " ", 0)
+        ' Claim waits up to 500 ms; ClearText blanks both rows.
+        Device.ClearText()
         Device.Close()
 
     End Sub
@@ -72,7 +72,7 @@ Public Class LineDisplayDLL
         rc = Device.ClaimDevice(500)
         TextBox2.Text &= "Claim  rc = " & rc & vbNewLine
         Device.DeviceEnabled = True
-        TextBox2.Text &= "Enable  rc = " & rc & vbNewLine
+        TextBox2.Text &= "Enable" & vbNewLine
 
         Device.DisplayText("NORVORA Line Display Test01234567890123456789", 0)
         TextBox2.Text &= "Sending data to the display" & vbNewLine

@@ -10,8 +10,9 @@ Public Class MSROCX
 
     Private Sub DeviceInfo()
         ' The device is opened only long enough to read its description properties; all of them
-        ' are read before the Close below.
-        Device.Open(DeviceName)
+        ' are read before the Close below. While Start's session holds the device this Open fails,
+        ' and that session is left open to go on reading.
+        Dim openrc As Integer = Device.Open(DeviceName)
         TextBox4.Text = "Name: " & vbTab & vbTab & vbTab & DeviceName & vbCrLf
         TextBox4.Text &= "Device Name: " & vbTab & vbTab & Device.DeviceName & vbCrLf
         If GetLDN("msr", DeviceName) <> "" Then
@@ -22,7 +23,7 @@ Public Class MSROCX
         TextBox4.Text &= "Control Object Version: " & vbTab & Device.ControlObjectVersion & vbCrLf
         TextBox4.Text &= "Service Object Description: " & vbTab & Device.ServiceObjectDescription & vbCrLf
         TextBox4.Text &= "Service Object Version: " & vbTab & Device.ServiceObjectVersion
-        Device.Close()
+        If openrc = 0 Then Device.Close()
 
         TextBox3.Clear()
         TextBox3.Refresh()

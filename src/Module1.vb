@@ -11,11 +11,14 @@ Module Module1
 
         Dim rk As Microsoft.Win32.RegistryKey
         rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\oleforretail\serviceopos\" & keyname)
+        ' A device class with no key has no logical names.
+        If rk Is Nothing Then Exit Function
         For Each ver In rk.GetValueNames
             If rk.GetValue(ver) = devicename Then
                 GetLDN = GetLDN & ver & ", "
             End If
         Next
+        rk.Close()
 
         ' Drops the trailing ", ".
         If GetLDN <> "" Then GetLDN = Mid(GetLDN, 1, GetLDN.Length - 2)

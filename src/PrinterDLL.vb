@@ -43,12 +43,19 @@ Public Class PrinterDLL
 		TextBox5.Text = "Open " & DeviceName & "  rc = " & rc & vbCrLf
 		' Refresh repaints now, because the handler holds the UI thread until every step ends.
 		TextBox5.Refresh()
+		If rc <> 0 Then Exit Sub
 
 		' The timeout is in milliseconds, so this waits up to one second for another holder to
 		' release the printer.
 		rc = Device.ClaimDevice(1000)
 		TextBox5.Text &= "Claim  rc = " & rc & vbCrLf
 		TextBox5.Refresh()
+		' An unclaimed printer prints nothing, so it is only closed again.
+		If rc <> 0 Then
+			rc = Device.Close()
+			TextBox5.Text &= "Close  rc = " & rc
+			Exit Sub
+		End If
 
 		' OPOS order is claim, enable, print, then undo in reverse. A property set returns no
 		' code, so this step logs none.
@@ -60,8 +67,10 @@ Public Class PrinterDLL
 		TextBox5.Refresh()
 
 		For i = 1 To 5
-			Device.PrintNormal(POS.Devices.OPOS_Constants.PTR_S_RECEIPT, "NORVORA OPOS Printer Test" & vbNewLine & "01234567890123456789" & vbNewLine)
+			rc = Device.PrintNormal(POS.Devices.OPOS_Constants.PTR_S_RECEIPT, "NORVORA OPOS Printer Test" & vbNewLine & "01234567890123456789" & vbNewLine)
+			If rc <> 0 Then Exit For
 		Next
+		If rc <> 0 Then TextBox5.Text &= "Print  rc = " & rc & vbCrLf
 
 		Device.DeviceEnabled = False
 		TextBox5.Text &= "Disable" & vbCrLf

@@ -43,11 +43,18 @@ Public Class PrinterOCX
 		rc = Device.Open(DeviceName)
 		TextBox5.Text = "Open " & DeviceName & "  rc = " & rc & vbCrLf
 		TextBox5.Refresh()
+		If rc <> 0 Then Exit Sub
 
 		' Waits up to 1000 milliseconds, one second, for another holder to release the printer.
 		rc = Device.ClaimDevice(1000)
 		TextBox5.Text &= "Claim  rc = " & rc & vbCrLf
 		TextBox5.Refresh()
+		' An unclaimed printer prints nothing, so it is only closed again.
+		If rc <> 0 Then
+			rc = Device.Close()
+			TextBox5.Text &= "Close  rc = " & rc
+			Exit Sub
+		End If
 
 		' OPOS needs claim before enable and enable before print, and teardown runs in reverse.
 		' Property sets give no result code.
@@ -58,10 +65,13 @@ Public Class PrinterOCX
 		TextBox5.Text &= "Sending data to the printer" + vbCrLf
 		TextBox5.Refresh()
 
-		' Prints five copies of the same two-line sample, each ending on a new line.
+		' Prints five copies of the same two-line sample, each ending on a new line; the first copy
+		' that fails ends the run, and its rc is logged.
 		For i = 1 To 5
-			Device.PrintNormal(OposPOSPrinter_CCO.OPOS_Constants.PTR_S_RECEIPT, "NORVORA OPOS Printer Test" & vbNewLine & "01234567890123456789" & vbNewLine)
+			rc = Device.PrintNormal(OposPOSPrinter_CCO.OPOS_Constants.PTR_S_RECEIPT, "NORVORA OPOS Printer Test" & vbNewLine & "01234567890123456789" & vbNewLine)
+			If rc <> 0 Then Exit For
 		Next
+		If rc <> 0 Then TextBox5.Text &= "Print  rc = " & rc & vbCrLf
 
 		Device.DeviceEnabled = False
 		TextBox5.Text &= "Disable" & vbCrLf

@@ -31,10 +31,11 @@ Public Class OPOSLineDisplay
         Return OPOS_SUCCESS
     End Function
 
-    Public Function DisplayTextAt(ByVal Row As Integer, ByVal Column As Integer, ByVal Data As String, ByVal Attribute As Integer) As Integer
+    ' Blanks both rows: a screen of spaces written from the top left leaves the cursor there.
+    Public Function ClearText() As Integer
         If Not DeviceEnabled Then Return OPOS_E_DISABLED
-        Cursor = Row * Columns + Column
-        Return DisplayText(Data, Attribute)
+        Cursor = 0
+        Return DisplayText(Space(Screen.Length), 0)
     End Function
 
 End Class

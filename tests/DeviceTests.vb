@@ -13,7 +13,7 @@ Public Class DeviceTests
     End Sub
 
     <Fact>
-    Public Sub DeviceTypeWithoutKeyShowsTheErrorThenDriverNotInstalled()
+    Public Sub DeviceTypeWithoutKeyOrDevicesShowsDriverNotInstalled()
         Dim main As Form = Form1()
         Registry.LocalMachine.DeleteSubKeyTree("Software\OLEforRetail\ServiceOPOS\msr")
         Try
@@ -21,6 +21,9 @@ Public Class DeviceTests
             Assert.Contains("NullReferenceException", boxes(0))
             Assert.Equal("OPOS MSR driver not installed", boxes(1))
             Assert.False(UI(Function() Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is Global.J2_OPOS_Device_Test.MSROCX AndAlso f.Visible)))
+            ' A key with no devices under it: no error box, only the driver message.
+            Registry.LocalMachine.CreateSubKey("Software\OLEforRetail\ServiceOPOS\msr").Close()
+            Assert.Equal({"OPOS MSR driver not installed"}, MessageBoxes(main, "Button3", 1))
         Finally
             Register("msr", "msr")
         End Try
@@ -54,7 +57,7 @@ Public Class DeviceTests
         Assert.Equal("open", File.ReadAllText(port))
         File.WriteAllText(port, "shut")
         WaitFor(Function() Text(drawer, "TextBox1").EndsWith("Close  rc = 0" & vbCrLf))
-        Assert.EndsWith("Cash Drawer is closed" & vbCrLf & "Disable  rc = 0" & vbCrLf & "Release  rc = 0" & vbCrLf & "Close  rc = 0" & vbCrLf, Text(drawer, "TextBox1"))
+        Assert.EndsWith("Cash Drawer is closed" & vbCrLf & "Disable" & vbCrLf & "Release  rc = 0" & vbCrLf & "Close  rc = 0" & vbCrLf, Text(drawer, "TextBox1"))
         Click(drawer, "Button2")
     End Sub
 
@@ -63,7 +66,7 @@ Public Class DeviceTests
         Dim display As Form = Open("Button2", ocx, "LineDisplay")
         Dim name As String = Text(display, "ComboBox1"), port As String = PortFile(name)
         Click(display, "Button2")
-        Assert.Equal("Open " & name & "  rc = 0" & vbNewLine & "Claim  rc = 0" & vbNewLine & "Enable  rc = 0" & vbNewLine &
+        Assert.Equal("Open " & name & "  rc = 0" & vbNewLine & "Claim  rc = 0" & vbNewLine & "Enable" & vbNewLine &
                      "Sending data to the display" & vbNewLine & "Disable " & vbNewLine & "Release   rc = 0" & vbNewLine &
                      "Close   rc = 0" & vbNewLine, Text(display, "TextBox2"))
         Assert.Equal("56789RA Line Display" & vbCrLf & " Test012345678901234" & vbCrLf, File.ReadAllText(port))
