@@ -6,16 +6,16 @@ Module Module1
     ''' </summary>
     Public Function GetLDN(ByVal keyname As String, ByVal devicename As String) As String
 
-        Dim ver As String
+        Dim valueName As String
         GetLDN = ""
 
         Dim rk As Microsoft.Win32.RegistryKey
         rk = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\oleforretail\serviceopos\" & keyname)
         ' A device class with no key has no logical names.
         If rk Is Nothing Then Exit Function
-        For Each ver In rk.GetValueNames
-            If rk.GetValue(ver) = devicename Then
-                GetLDN = GetLDN & ver & ", "
+        For Each valueName In rk.GetValueNames
+            If rk.GetValue(valueName) = devicename Then
+                GetLDN = GetLDN & valueName & ", "
             End If
         Next
         rk.Close()
