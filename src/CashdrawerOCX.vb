@@ -15,16 +15,16 @@ Public Class CashdrawerOCX
     ''' </summary>
     Sub DeviceInfo()
         Dim openrc As Integer = Device.Open(DeviceName)
-        TextBox4.Text = "Name: " & Chr(9) & Chr(9) & Chr(9) & DeviceName & Chr(13) & Chr(10)
-        TextBox4.Text = TextBox4.Text & "Device Name: " & Chr(9) & Chr(9) & Device.DeviceName & Chr(13) & Chr(10)
+        TextBox4.Text = "Name: " & vbTab & vbTab & vbTab & DeviceName & vbCrLf
+        TextBox4.Text = TextBox4.Text & "Device Name: " & vbTab & vbTab & Device.DeviceName & vbCrLf
         If GetLDN("cashdrawer", DeviceName) <> "" Then
-            TextBox4.Text = TextBox4.Text & "LDN: " & Chr(9) & Chr(9) & Chr(9) & GetLDN("cashdrawer", DeviceName) & Chr(13) & Chr(10)
+            TextBox4.Text = TextBox4.Text & "LDN: " & vbTab & vbTab & vbTab & GetLDN("cashdrawer", DeviceName) & vbCrLf
         End If
-        TextBox4.Text = TextBox4.Text & "Device Description: " & Chr(9) & Device.DeviceDescription & Chr(13) & Chr(10)
-        TextBox4.Text = TextBox4.Text & "Control Object Description: " & Chr(9) & Device.ControlObjectDescription & Chr(13) & Chr(10)
-        TextBox4.Text = TextBox4.Text & "Control Object Version: " & Chr(9) & Device.ControlObjectVersion & Chr(13) & Chr(10)
-        TextBox4.Text = TextBox4.Text & "Service Object Description: " & Chr(9) & Device.ServiceObjectDescription & Chr(13) & Chr(10)
-        TextBox4.Text = TextBox4.Text & "Service Object Version: " & Chr(9) & Device.ServiceObjectVersion
+        TextBox4.Text = TextBox4.Text & "Device Description: " & vbTab & Device.DeviceDescription & vbCrLf
+        TextBox4.Text = TextBox4.Text & "Control Object Description: " & vbTab & Device.ControlObjectDescription & vbCrLf
+        TextBox4.Text = TextBox4.Text & "Control Object Version: " & vbTab & Device.ControlObjectVersion & vbCrLf
+        TextBox4.Text = TextBox4.Text & "Service Object Description: " & vbTab & Device.ServiceObjectDescription & vbCrLf
+        TextBox4.Text = TextBox4.Text & "Service Object Version: " & vbTab & Device.ServiceObjectVersion
         If openrc = 0 Then Device.Close()
         TextBox4.Refresh()
         TextBox1.Clear()
@@ -42,13 +42,13 @@ Public Class CashdrawerOCX
             ' Stop first so a later tick cannot run this teardown again on an already closed
             ' device.
             Timer1.Stop()
-            TextBox1.Text = TextBox1.Text & "Cash Drawer is closed" & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Cash Drawer is closed" & vbCrLf
             Device.DeviceEnabled = False
-            TextBox1.Text = TextBox1.Text & "Disable" & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Disable" & vbCrLf
             rc = Device.ReleaseDevice()
-            TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & vbCrLf
             rc = Device.Close()
-            TextBox1.Text = TextBox1.Text & "Close  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Close  rc = " & rc & vbCrLf
         End If
     End Sub
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
@@ -62,22 +62,22 @@ Public Class CashdrawerOCX
             Device.Close()
         End If
         rc = Device.Open(DeviceName)
-        TextBox1.Text = "Open devicename " & DeviceName & "  rc = " & rc & Chr(13) & Chr(10)
+        TextBox1.Text = "Open devicename " & DeviceName & "  rc = " & rc & vbCrLf
         ' Waits up to 500 ms for exclusive access.
         rc = Device.ClaimDevice(500)
-        TextBox1.Text = TextBox1.Text & "Claim  rc = " & rc & Chr(13) & Chr(10)
+        TextBox1.Text = TextBox1.Text & "Claim  rc = " & rc & vbCrLf
         Device.DeviceEnabled = True
-        TextBox1.Text = TextBox1.Text & "Enable" & Chr(13) & Chr(10)
+        TextBox1.Text = TextBox1.Text & "Enable" & vbCrLf
 
         rc = Device.OpenDrawer()
-        TextBox1.Text = TextBox1.Text & "Opening Drawer  rc = " & rc & Chr(13) & Chr(10)
+        TextBox1.Text = TextBox1.Text & "Opening Drawer  rc = " & rc & vbCrLf
         Dim state As Boolean
         state = Device.DrawerOpened
         If state = True Then
-            TextBox1.Text = TextBox1.Text & "Cash Drawer is open" & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Cash Drawer is open" & vbCrLf
             Timer1.Start()
         Else
-            TextBox1.Text = TextBox1.Text & "Cash Drawer is closed" & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Cash Drawer is closed" & vbCrLf
             ' The timer starts even when the drawer reads closed, so the first tick still releases
             ' and closes the device.
             Timer1.Start()
@@ -92,13 +92,13 @@ Public Class CashdrawerOCX
         ' Only an enabled device is torn down; otherwise the form just closes.
         If Device.DeviceEnabled = True Then
             Device.DeviceEnabled = False
-            TextBox1.Text = TextBox1.Text & "Disable" & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Disable" & vbCrLf
             TextBox1.Refresh()
             rc = Device.ReleaseDevice()
-            TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Release  rc = " & rc & vbCrLf
             TextBox1.Refresh()
             rc = Device.Close()
-            TextBox1.Text = TextBox1.Text & "Close  rc = " & rc & Chr(13) & Chr(10)
+            TextBox1.Text = TextBox1.Text & "Close  rc = " & rc & vbCrLf
             TextBox1.Refresh()
 
             ' The Refresh calls paint the log at once, and this pause keeps it on screen for 1.2
