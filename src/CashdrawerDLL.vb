@@ -36,8 +36,7 @@ Public Class CashdrawerDLL
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         System.Windows.Forms.Application.DoEvents()
 
-        Dim State As Boolean = Device.DrawerOpened
-        If State = False Then
+        If Device.DrawerOpened = False Then
             ' Stop first so a later tick cannot run this teardown again on an already closed
             ' device.
             Timer1.Stop()
@@ -70,9 +69,7 @@ Public Class CashdrawerDLL
 
         rc = Device.OpenDrawer()
         TextBox1.Text = TextBox1.Text & "Opening Drawer  rc = " & rc & vbCrLf
-        Dim state As Boolean
-        state = Device.DrawerOpened
-        If state = True Then
+        If Device.DrawerOpened = True Then
             TextBox1.Text = TextBox1.Text & "Cash Drawer is open" & vbCrLf
             Timer1.Start()
         Else
