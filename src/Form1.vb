@@ -101,7 +101,7 @@ Public Class Form1
         My.Forms.AboutBox1.Show()
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
 
         If RadioButton1.Checked = True Then
 
