@@ -9,27 +9,27 @@ Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Fills the device list on the test form for device type cb (1 cash drawer, 2 line display, 3
+    ''' Fills the device list on the test form for deviceType (1 cash drawer, 2 line display, 3
     ''' MSR, 4 printer) with the service names under
     ''' HKLM\Software\oleforretail\serviceopos\&lt;key&gt;. The OCX or DLL form is chosen by the
     ''' radio buttons. Returns False after showing the error for any failure, including a missing
     ''' key, where OpenSubKey returns Nothing and GetSubKeyNames throws, and False with no error when
     ''' the key holds no service names.
     ''' </summary>
-    Public Function GetRegKeys(ByVal cb As Integer, ByVal key As String) As Boolean
+    Public Function GetRegKeys(ByVal deviceType As Integer, ByVal key As String) As Boolean
 
         Try
-            Dim localMachineKey As Microsoft.Win32.RegistryKey
+            Dim deviceClassKey As Microsoft.Win32.RegistryKey
             Dim subKeys() As String
 
             Dim idx As Integer
 
             ' The key names passed in are "cashdrawer", "linedisplay", "msr" and "posprinter", and
             ' each must match the folder under serviceopos.
-            localMachineKey = Registry.LocalMachine.OpenSubKey("Software\oleforretail\serviceopos\" & key)
+            deviceClassKey = Registry.LocalMachine.OpenSubKey("Software\oleforretail\serviceopos\" & key)
 
             ' get listing of all subkey names
-            subKeys = localMachineKey.GetSubKeyNames()
+            subKeys = deviceClassKey.GetSubKeyNames()
             ' With no subkeys nothing is added and False is returned.
             If subKeys.Length > 0 Then
                 ' Touching a My.Forms default instance creates the form, and a form whose control
@@ -41,7 +41,7 @@ Public Class Form1
                     ' A name the combo already lists is not added again, so a repeated click
                     ' while the form stays open lists each device once.
                     For idx = 0 To subKeys.Length - 1
-                        Select Case cb
+                        Select Case deviceType
                             Case 1
                                 '## Cashdrawer
                                 If RadioButton1.Checked = True Then
@@ -86,7 +86,7 @@ Public Class Form1
 
 
             ' close the subkey
-            localMachineKey.Close()
+            deviceClassKey.Close()
 
             Return subKeys.Length > 0
 
