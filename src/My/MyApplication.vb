@@ -13,21 +13,21 @@ Namespace My
         Private Function ResolveAssemblies(ByVal sender As Object, ByVal e As System.ResolveEventArgs) As Assembly
 
             ' Only the simple name is compared; the requested version and key are ignored.
-            Dim eAss As New AssemblyName(e.Name)
+            Dim requested As New AssemblyName(e.Name)
 
-            If eAss.Name = "Interop.OposCashDrawer_1_6_Lib" Then
+            If requested.Name = "Interop.OposCashDrawer_1_6_Lib" Then
                 Return Assembly.Load(My.Resources.Interop_OposCashDrawer_1_6_Lib)
             End If
 
-            If eAss.Name = "Interop.OposLineDisplay_1_6_Lib" Then
+            If requested.Name = "Interop.OposLineDisplay_1_6_Lib" Then
                 Return Assembly.Load(My.Resources.Interop_OposLineDisplay_1_6_Lib)
             End If
 
-            If eAss.Name = "Interop.OposMSR_1_6_Lib" Then
+            If requested.Name = "Interop.OposMSR_1_6_Lib" Then
                 Return Assembly.Load(My.Resources.Interop_OposMSR_1_6_Lib)
             End If
 
-            If eAss.Name = "Interop.OposPOSPrinter_CCO" Then
+            If requested.Name = "Interop.OposPOSPrinter_CCO" Then
                 Return Assembly.Load(My.Resources.Interop_OposPOSPrinter_CCO)
             End If
 
